@@ -1227,6 +1227,7 @@ Public Class Form1
     Private an As Boolean = True
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         vorcoord = e.Location
+        Timer5.Start()
     End Sub
 
     Private Sub TextBox2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
