@@ -1,13 +1,12 @@
 Public Class ModusTest
     ''' <summary>Starts a game in the given mode with the clock set to the given seconds.</summary>
-    Private Function Spiel(ByVal modus As RadioButton, ByVal f As Form1, ByVal sekunden As Integer) As Form1
+    Private Sub Spiel(ByVal modus As RadioButton, ByVal f As Form1, ByVal sekunden As Integer)
         modus.Checked = True
         f.Button2.PerformClick()
         f.Timer1.Stop()
         Setze(f, "zeit", TimeSpan.FromSeconds(sekunden - 1))
         Rufe(f, "Timer3_Tick", Nothing, EventArgs.Empty)
-        Return f
-    End Function
+    End Sub
 
     Private Function Hoechstwert(ByVal f As Form1) As Func(Of Double)
         Dim hoechst As Double = 0
