@@ -4,14 +4,13 @@ Public Class HighscoreTest
     ''' <summary>Starts with the endless list holding 1000, 900 ... 100 points.</summary>
     Private Function MitListe() As Form1
         Starte().Dispose()
-        Dim xml As New Xml.XmlDocument()
-        xml.Load(Path.Combine(Ordner, "highscore.xml"))
+        Dim raenge As Xml.XmlNodeList = Liste("unendlich")
         Dim i As Integer = 10
-        For Each rang As Xml.XmlNode In xml.SelectNodes("/stapler_highscore/unendlich/*")
+        For Each rang As Xml.XmlNode In raenge
             rang.Attributes("Punkte").Value = i * 100
             i -= 1
         Next
-        xml.Save(Path.Combine(Ordner, "highscore.xml"))
+        raenge(0).OwnerDocument.Save(Path.Combine(Ordner, "highscore.xml"))
         Return Starte(False)
     End Function
 
