@@ -124,6 +124,8 @@ Public Class Form1
                 roll.DrawImage(My.Resources.Stein, 20 + (form(u).X - 3) * 20, 30 + (form(u).Y * 20), 20, 20)
             End If
         Next
+        roll.Dispose()
+        If PictureBox2.Image Is Nothing = False Then PictureBox2.Image.Dispose()
         PictureBox2.Image = mal
     End Sub
     ''' <summary>
@@ -284,15 +286,15 @@ Public Class Form1
         Return keinevoll
     End Function
     ''' <summary>
-    ''' Shows the text and waits, pumping events, until Timer6 ticks after 1000 ms and sets weiter.
-    ''' The caller resumes only then.
+    ''' Shows the text and waits, pumping events, until Timer6 ticks after 1000 ms and sets weiter,
+    ''' or until the form starts closing (an is False). The caller resumes only then.
     ''' </summary>
     Private Sub benach(ByVal text As String) 'Benachrichtigungslabel
         Label17.Text = text
         Label17.Visible = True
         Label17.BringToFront()
         Timer6.Start()
-        While weiter = False
+        While weiter = False And an
             Windows.Forms.Application.DoEvents()
         End While
         weiter = False
@@ -447,9 +449,9 @@ Public Class Form1
     End Sub
     Public Delegate Sub punz(ByVal wieviel As Short)
     Public Sub punkter(ByVal wieviel As Short, Optional ByVal ender As Boolean = False)
-        If CheckBox1.Checked Then
+        If CheckBox1.Checked And Not Label7.InvokeRequired Then
             ' With rising speed on, points scale by level / 10 + 1. At level 5, 120 points become
-            ' 180.
+            ' 180. A call from the worker thread is scaled once, after Invoke brings it here.
             wieviel = wieviel * ((Label9.Text / 10) + 1)
         End If
         ' zeilen calls this from its worker thread. The label may only be changed on the UI
@@ -521,6 +523,8 @@ Public Class Form1
                 End If
             Next
         Next
+        zaich.Dispose()
+        If PictureBox1.Image Is Nothing = False Then PictureBox1.Image.Dispose()
         PictureBox1.Image = laich
     End Sub
 
@@ -769,9 +773,11 @@ Public Class Form1
         TextBox2.SelectAll()
         TextBox2.Focus()
         'Warten bis Spieler drückt!
-        While spname = ""
+        While spname = "" And an
             Windows.Forms.Application.DoEvents()
         End While
+        ' Closing the form during the wait drops the entry.
+        If Not an Then Exit Sub
 
         'Jetzt einen neuen Spieler Highscore einen!
         nummer = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
@@ -954,6 +960,10 @@ Public Class Form1
 
             If sound Then
                 Dim ton As String = My.Application.Info.DirectoryPath + "\sound\STATIC.wav"
+                If eff Is Nothing = False Then
+                   eff.Stop()
+                   eff.Dispose()
+                End If
                 eff = New Audio(ton)
                 eff.Play()
             End If
@@ -1235,7 +1245,7 @@ Public Class Form1
     End Sub
 
     Private Sub TextBox2_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyUp
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And TextBox2.Text <> "" Then
             Panel5.Visible = False
             ' Hiding the panel and setting spname ends the wait in eintragen.
             spname = TextBox2.Text

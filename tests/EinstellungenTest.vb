@@ -68,12 +68,28 @@ Public Class EinstellungenTest
         f.NumericUpDown2.Value = 2
         f.CheckBox2.Checked = True
         f.R2.Checked = True
-        Rufe(f.PictureBox3, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, f.PictureBox3.Width - 1, 5, 0))
+        f.Label7.Text = "500"
+        f.Label8.Text = "00:03:00"
+        Dim haengt As Boolean
+        Dim notfall As New Timer() With {.Interval = 3000}
+        AddHandler notfall.Tick,
+            Sub()
+                notfall.Stop()
+                haengt = True
+                Setze(f, "weiter", True)
+                Setze(f, "spname", "Notfall")
+            End Sub
+        notfall.Start()
+        f.BeginInvoke(Sub() Rufe(f.PictureBox3, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, f.PictureBox3.Width - 1, 5, 0)))
+        f.verloren()
+        notfall.Stop()
+        Assert.False(haengt)
         For i As Integer = 1 To 40
             If f.IsDisposed Then Exit For
             Warte(50)
         Next
         Assert.True(f.IsDisposed)
+        Assert.Equal("0", Liste("punkte")(0).Attributes("Punkte_Zeit").Value)
         Dim g As Form1 = Starte(False)
         Try
             Assert.True(g.RadioButton3.Checked)

@@ -20,12 +20,24 @@ Public Class HighscoreTest
         Try
             f.Label7.Text = "500"
             f.Label8.Text = "00:03:00"
+            Dim leerOffen As Boolean
+            AddHandler f.Panel5.VisibleChanged,
+                Sub()
+                    If f.Panel5.Visible Then
+                        f.BeginInvoke(Sub()
+                                          f.TextBox2.Text = ""
+                                          Rufe(f.TextBox2, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+                                          leerOffen = f.Panel5.Visible
+                                      End Sub)
+                    End If
+                End Sub
             Antworte(f, "Anna")
             Rufe(f, "eintragen")
             Dim rang As Xml.XmlNode = Liste("unendlich")(0)
             Assert.Equal({"Anna", "500", "00:03:00"}, {rang.Attributes("Name").Value, rang.Attributes("Punkte").Value, rang.Attributes("Zeit").Value})
             Assert.Equal("Anna", f.DataGridView1.Rows(0).Cells(0).Value)
             Assert.True(f.DataGridView1.Rows(0).Selected)
+            Assert.True(leerOffen)
             Assert.False(f.Panel5.Visible)
         Finally
             f.Dispose()

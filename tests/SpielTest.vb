@@ -14,6 +14,10 @@ Public Class SpielTest
             Taste(f, Keys.Right)
             Taste(f, Keys.Down)
             Assert.Equal(New Point(start(0).X, start(0).Y + 2), Stein(f)(0))
+            Rufe(f, "Timer2_Tick", Nothing, EventArgs.Empty)
+            Dim bild As Image = f.PictureBox1.Image
+            Rufe(f, "Timer2_Tick", Nothing, EventArgs.Empty)
+            Assert.Throws(Of ArgumentException)(Function() bild.Width)
 
             Taste(f, Keys.Space)
             Warte(100)
@@ -52,6 +56,17 @@ Public Class SpielTest
             Assert.Equal("9640", f.Label7.Text)
             Assert.Equal("5", f.Label9.Text)
             Assert.Equal(520, f.Timer1.Interval)
+            Dim m As Integer(,) = Brett(f)
+            For x As Integer = 0 To 9
+                m(x, 16) = 2
+                m(x, 17) = 2
+            Next
+            Dim zeilen As New Threading.Thread(AddressOf f.zeilen)
+            zeilen.Start()
+            Do
+                Warte(50)
+            Loop While zeilen.IsAlive
+            Assert.Equal("9820", f.Label7.Text)
         Finally
             f.Dispose()
         End Try
