@@ -262,12 +262,11 @@ Public Class Form1
         Next
         If voll.Count > 0 Then
             If sound Then
-                Dim strng As String = My.Application.Info.DirectoryPath + "\sound\ELECTRI.wav"
                 If eff Is Nothing = False Then
                   eff.Stop()
                   eff.Dispose()
                 End If
-                eff = New Audio(strng)
+                eff = New Audio(My.Application.Info.DirectoryPath + "\sound\ELECTRI.wav")
                 eff.Play()
             End If
             ' Keeps the marked rows (3) on screen long enough for Timer2 to draw them.
@@ -406,16 +405,14 @@ Public Class Form1
         Return stu + ":" + min + ":" + sek
     End Function
     Sub gewinn()
-        Dim ton As String = My.Application.Info.DirectoryPath + "\sound\01_glok.wav"
         If eff Is Nothing = False Then 
            eff.Stop()
            eff.Dispose()
         End If
 
-        eff = New Audio(ton)
+        eff = New Audio(My.Application.Info.DirectoryPath + "\sound\01_glok.wav")
         eff.Play()
 
-        Dim clim(9, 17) As Integer
         If RadioButton3.Checked = True Then
 
         Else
@@ -423,7 +420,7 @@ Public Class Form1
             ' does not re-enter gewinn.
             Call punkter(1000, True)
         End If
-        matrix = clim
+        matrix = New Integer(9, 17) {}
 
         akt = False
         Timer1.Stop()
@@ -901,8 +898,7 @@ Public Class Form1
         Select Case aktsong - 1
 
             Case 0
-                Dim sonng As String = My.Application.Info.DirectoryPath + "\sound\01_Jap.mp3"
-                back = New Audio(sonng)
+                back = New Audio(My.Application.Info.DirectoryPath + "\sound\01_Jap.mp3")
                 back.Play()
 
                 ' Duration is in seconds. The timer restarts the song half a second after it ends.
@@ -910,8 +906,7 @@ Public Class Form1
                 Timer4.Start()
 
             Case 1
-                Dim sonng As String = My.Application.Info.DirectoryPath + "\sound\02_hekt.mp3"
-                back = New Audio(sonng)
+                back = New Audio(My.Application.Info.DirectoryPath + "\sound\02_hekt.mp3")
                 back.Play()
 
                 Timer4.Interval = back.Duration * 1000 + 500
@@ -959,12 +954,11 @@ Public Class Form1
         ElseIf e.KeyCode = Windows.Forms.Keys.Space Then
 
             If sound Then
-                Dim ton As String = My.Application.Info.DirectoryPath + "\sound\STATIC.wav"
                 If eff Is Nothing = False Then
                    eff.Stop()
                    eff.Dispose()
                 End If
-                eff = New Audio(ton)
+                eff = New Audio(My.Application.Info.DirectoryPath + "\sound\STATIC.wav")
                 eff.Play()
             End If
             ' Hard drop: ticks while the piece can fall, then one more tick locks it and spawns
@@ -989,13 +983,12 @@ Public Class Form1
     Public Sub dreh(ByVal wo As Integer) 'Drehen!
         If sound Then
 
-            Dim strng As String = My.Application.Info.DirectoryPath + "\sound\ELBOUNCE.wav"
             If eff Is Nothing = False Then
                eff.Stop()
                eff.Dispose()
             End If
 
-            eff = New Audio(strng)
+            eff = New Audio(My.Application.Info.DirectoryPath + "\sound\ELBOUNCE.wav")
             eff.Play()
         End If
         Dim formkos2(3) As Point
@@ -1033,8 +1026,7 @@ Public Class Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
 
         'Grundvariablen und Settings
-        Dim matr(9, 17) As Integer
-        matrix = matr
+        matrix = New Integer(9, 17) {}
         spname = ""
         Timer1.Interval = 800
         If CheckBox1.Checked Then 'Setting aller vorigen Einstellungen
@@ -1140,8 +1132,7 @@ Public Class Form1
         Call Button5_Click(Button5, System.EventArgs.Empty)
 
         spiel = False
-        Dim matr(9, 17) As Integer
-        matrix = matr
+        matrix = New Integer(9, 17) {}
 
         akt = False
         Timer1.Stop()
