@@ -111,22 +111,22 @@ Public Class Form1
         End Select
         ' Blocks are 20 px, and the offsets centre each shape in the 100 x 100 preview. The bar
         ' spans x 10 to 90, the square 30 to 70, and the others 20 to 80.
-        Dim mal As New Bitmap(100, 100) 'Über verzerrungen bei All
-        Dim roll As Graphics = Graphics.FromImage(mal)
+        Dim bild As New Bitmap(100, 100) 'Über verzerrungen bei All
+        Dim zeichner As Graphics = Graphics.FromImage(bild)
         For u As Integer = 0 To 3
 
             If vorformt = 1 Then 'Kleinere Version
-                roll.DrawImage(My.Resources.Stein, 10 + (form(u).X - 2) * 20, 40 + (form(u).Y * 20), 20, 20)
+                zeichner.DrawImage(My.Resources.Stein, 10 + (form(u).X - 2) * 20, 40 + (form(u).Y * 20), 20, 20)
             ElseIf vorformt = 0 Then
-                roll.DrawImage(My.Resources.Stein, 30 + (form(u).X - 3) * 20, 30 + (form(u).Y * 20), 20, 20)
+                zeichner.DrawImage(My.Resources.Stein, 30 + (form(u).X - 3) * 20, 30 + (form(u).Y * 20), 20, 20)
 
             Else
-                roll.DrawImage(My.Resources.Stein, 20 + (form(u).X - 3) * 20, 30 + (form(u).Y * 20), 20, 20)
+                zeichner.DrawImage(My.Resources.Stein, 20 + (form(u).X - 3) * 20, 30 + (form(u).Y * 20), 20, 20)
             End If
         Next
-        roll.Dispose()
+        zeichner.Dispose()
         If PictureBox2.Image Is Nothing = False Then PictureBox2.Image.Dispose()
-        PictureBox2.Image = mal
+        PictureBox2.Image = bild
     End Sub
     ''' <summary>
     ''' Takes the preview piece as the current one, picks a new preview, draws it and places the
@@ -303,10 +303,10 @@ Public Class Form1
     ''' row 1 and is itself left as is.
     ''' </summary>
     Public Sub zeilenlösch(ByVal wo As Integer)
-        For y As Short = 0 To 9
-            For i As Short = wo To 1 Step -1
-                If prudrub(y, i) = False Then
-                    matrix(y, i) = matrix(y, i - 1)
+        For x As Short = 0 To 9
+            For y As Short = wo To 1 Step -1
+                If prudrub(x, y) = False Then
+                    matrix(x, y) = matrix(x, y - 1)
                 End If
             Next
         Next
@@ -454,8 +454,8 @@ Public Class Form1
         ' zeilen calls this from its worker thread. The label may only be changed on the UI
         ' thread, so the call is passed there with Invoke.
         If Label7.InvokeRequired Then
-            Dim dreh As New punz(AddressOf punkter)
-            Me.Invoke(dreh, wieviel)
+            Dim aufruf As New punz(AddressOf punkter)
+            Me.Invoke(aufruf, wieviel)
 
         Else
             Label7.Text = Val(Label7.Text) + wieviel
@@ -502,27 +502,27 @@ Public Class Form1
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' Drawn at 50 px per cell into a 500 x 900 image, which PictureBox1 stretches to its size.
         ' Cells 1 and 2 use the same image.
-        Dim laich As New Bitmap(500, 900)
-        Dim zaich As Graphics = Graphics.FromImage(laich)
+        Dim bild As New Bitmap(500, 900)
+        Dim zeichner As Graphics = Graphics.FromImage(bild)
         For i As Integer = 0 To 9
             For t As Integer = 0 To 17
 
                 If matrix(i, t) = 1 Or matrix(i, t) = 2 Then
 
-                    zaich.DrawImage(My.Resources.Stein, i * 50, t * 50, 50, 50)
+                    zeichner.DrawImage(My.Resources.Stein, i * 50, t * 50, 50, 50)
 
                 End If
                 If matrix(i, t) = 4 Then
-                    zaich.DrawImage(My.Resources.GStein, i * 50, t * 50, 50, 50)
+                    zeichner.DrawImage(My.Resources.GStein, i * 50, t * 50, 50, 50)
                 End If
                 If matrix(i, t) = 3 Then
-                    zaich.DrawImage(My.Resources.FStein, i * 50, t * 50, 50, 50)
+                    zeichner.DrawImage(My.Resources.FStein, i * 50, t * 50, 50, 50)
                 End If
             Next
         Next
-        zaich.Dispose()
+        zeichner.Dispose()
         If PictureBox1.Image Is Nothing = False Then PictureBox1.Image.Dispose()
-        PictureBox1.Image = laich
+        PictureBox1.Image = bild
     End Sub
 
     'Load und Close Event!
@@ -732,35 +732,35 @@ Public Class Form1
     End Sub
     'Highscore
     Private Sub highfuell(ByVal was As String)
-        Dim number As Xml.XmlNodeList = xi.SelectNodes("/stapler_highscore/" + was + "/child::*")
+        Dim raenge As Xml.XmlNodeList = xi.SelectNodes("/stapler_highscore/" + was + "/child::*")
         DataGridView1.Rows.Clear()
         ' Columns come from attribute positions 0 to 3, not names, so every Rang needs this order.
-        For Each rowi As Xml.XmlNode In number
-            DataGridView1.Rows.Add(rowi.Attributes.Item(0).Value, rowi.Attributes.Item(1).Value, rowi.Attributes.Item(2).Value, rowi.Attributes.Item(3).Value)
+        For Each rang As Xml.XmlNode In raenge
+            DataGridView1.Rows.Add(rang.Attributes.Item(0).Value, rang.Attributes.Item(1).Value, rang.Attributes.Item(2).Value, rang.Attributes.Item(3).Value)
         Next
 
     End Sub
 
     Private Sub eintragen()
-        Dim nummer As Xml.XmlNode
+        Dim rang As Xml.XmlNode
 
-        Dim number As Xml.XmlNodeList
+        Dim schlechtere As Xml.XmlNodeList
         If RadioButton1.Checked Then
             ' Lists are kept best first, so the matched entries are the tail that the new score
-            ' beats or ties. number(0) is the slot the new entry takes. If nothing matches, the
+            ' beats or ties. schlechtere(0) is the slot the new entry takes. If nothing matches, the
             ' score is not among the ten best.
-            number = xi.SelectNodes("/stapler_highscore/unendlich/child::*[@Punkte<=" & Val(Label7.Text) & "]")
+            schlechtere = xi.SelectNodes("/stapler_highscore/unendlich/child::*[@Punkte<=" & Val(Label7.Text) & "]")
         ElseIf RadioButton2.Checked Then
             ' Ranked by rate per minute: height 5 in 00:02:30 gives 5 / 2.5 = 2. The comma is
             ' replaced because a German culture formats decimals with a comma, while XPath needs a
             ' dot.
-            number = xi.SelectNodes("/stapler_highscore/hoehe/child::*[@Hoehe_Zeit<=" + Math.Round((NumericUpDown2.Value / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".") + "]")
+            schlechtere = xi.SelectNodes("/stapler_highscore/hoehe/child::*[@Hoehe_Zeit<=" + Math.Round((NumericUpDown2.Value / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".") + "]")
         ElseIf RadioButton3.Checked Then
-            number = xi.SelectNodes("/stapler_highscore/punkte/child::*[@Punkte_Zeit<=" + Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".") + "]")
+            schlechtere = xi.SelectNodes("/stapler_highscore/punkte/child::*[@Punkte_Zeit<=" + Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".") + "]")
         Else
-            number = xi.SelectNodes("/stapler_highscore/zeit/child::*[@Punkte_Zeit<=" + Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".") + "]")
+            schlechtere = xi.SelectNodes("/stapler_highscore/zeit/child::*[@Punkte_Zeit<=" + Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".") + "]")
         End If
-        If number.Count = 0 Then 'Nicht unter den besten zehn!
+        If schlechtere.Count = 0 Then 'Nicht unter den besten zehn!
             Exit Sub
         End If
 
@@ -777,64 +777,64 @@ Public Class Form1
         If Not an Then Exit Sub
 
         'Jetzt einen neuen Spieler Highscore einen!
-        nummer = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
-        nummer.Attributes.Append(xi.CreateAttribute("Name"))
+        rang = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
+        rang.Attributes.Append(xi.CreateAttribute("Name"))
 
-        nummer.Attributes("Name").Value = spname
+        rang.Attributes("Name").Value = spname
         spname = ""
         If RadioButton1.Checked Then
 
-            nummer.Attributes.Append(xi.CreateAttribute("Punkte"))
-            nummer.Attributes.Append(xi.CreateAttribute("Zeit"))
-            nummer.Attributes.Append(xi.CreateAttribute("Datum"))
+            rang.Attributes.Append(xi.CreateAttribute("Punkte"))
+            rang.Attributes.Append(xi.CreateAttribute("Zeit"))
+            rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
-            nummer.Attributes("Punkte").Value = Val(Label7.Text)
-            nummer.Attributes("Zeit").Value = Label8.Text
-            nummer.Attributes("Datum").Value = Now.Date.ToShortDateString
+            rang.Attributes("Punkte").Value = Val(Label7.Text)
+            rang.Attributes("Zeit").Value = Label8.Text
+            rang.Attributes("Datum").Value = Now.Date.ToShortDateString
 
-            xi.SelectNodes("/stapler_highscore/unendlich")(0).InsertBefore(nummer, number(0))
+            xi.SelectNodes("/stapler_highscore/unendlich")(0).InsertBefore(rang, schlechtere(0))
             ' Dropping the last entry after the insert keeps each list at ten.
             xi.SelectNodes("/stapler_highscore/unendlich")(0).RemoveChild(xi.SelectNodes("/stapler_highscore/unendlich/child::*[last()]")(0))
             Me.Label13_Click(Me.Label13, System.EventArgs.Empty)
         ElseIf RadioButton2.Checked Then
-            nummer.Attributes.Append(xi.CreateAttribute("Hoehe_Zeit"))
-            nummer.Attributes.Append(xi.CreateAttribute("Hoehe"))
-            nummer.Attributes.Append(xi.CreateAttribute("Datum"))
+            rang.Attributes.Append(xi.CreateAttribute("Hoehe_Zeit"))
+            rang.Attributes.Append(xi.CreateAttribute("Hoehe"))
+            rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
 
-            nummer.Attributes("Datum").Value = Now.Date.ToShortDateString
+            rang.Attributes("Datum").Value = Now.Date.ToShortDateString
             ' Same formula and formatting as the lookup, so stored values compare with later
             ' lookups alike.
-            nummer.Attributes("Hoehe_Zeit").Value = Math.Round((NumericUpDown2.Value / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".")
-            nummer.Attributes("Hoehe").Value = NumericUpDown2.Value
+            rang.Attributes("Hoehe_Zeit").Value = Math.Round((NumericUpDown2.Value / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".")
+            rang.Attributes("Hoehe").Value = NumericUpDown2.Value
 
-            xi.SelectNodes("/stapler_highscore/hoehe")(0).InsertBefore(nummer, number(0))
+            xi.SelectNodes("/stapler_highscore/hoehe")(0).InsertBefore(rang, schlechtere(0))
             xi.SelectNodes("/stapler_highscore/hoehe")(0).RemoveChild(xi.SelectNodes("/stapler_highscore/hoehe/child::*[last()]")(0))
             Me.Label14_Click(Me.Label14, System.EventArgs.Empty)
         ElseIf RadioButton3.Checked Then
-            nummer.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
-            nummer.Attributes.Append(xi.CreateAttribute("Zeit"))
+            rang.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
+            rang.Attributes.Append(xi.CreateAttribute("Zeit"))
 
-            nummer.Attributes("Punkte_Zeit").Value = Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".")
-            nummer.Attributes("Zeit").Value = Label8.Text
-            nummer.Attributes.Append(xi.CreateAttribute("Datum"))
+            rang.Attributes("Punkte_Zeit").Value = Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".")
+            rang.Attributes("Zeit").Value = Label8.Text
+            rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
-            nummer.Attributes("Datum").Value = Now.Date.ToShortDateString
+            rang.Attributes("Datum").Value = Now.Date.ToShortDateString
 
-            xi.SelectNodes("/stapler_highscore/punkte")(0).InsertBefore(nummer, number(0))
+            xi.SelectNodes("/stapler_highscore/punkte")(0).InsertBefore(rang, schlechtere(0))
             xi.SelectNodes("/stapler_highscore/punkte")(0).RemoveChild(xi.SelectNodes("/stapler_highscore/punkte/child::*[last()]")(0))
             Me.Label15_Click(Me.Label15, System.EventArgs.Empty)
         ElseIf RadioButton4.Checked Then
-            nummer.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
-            nummer.Attributes.Append(xi.CreateAttribute("Zeit"))
+            rang.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
+            rang.Attributes.Append(xi.CreateAttribute("Zeit"))
 
-            nummer.Attributes("Punkte_Zeit").Value = Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".")
-            nummer.Attributes("Zeit").Value = Label8.Text
-            nummer.Attributes.Append(xi.CreateAttribute("Datum"))
+            rang.Attributes("Punkte_Zeit").Value = Math.Round((Val(Label7.Text) / TimeSpan.Parse(Label8.Text).TotalMinutes), 2).ToString().Replace(",", ".")
+            rang.Attributes("Zeit").Value = Label8.Text
+            rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
-            nummer.Attributes("Datum").Value = Now.Date.ToShortDateString
+            rang.Attributes("Datum").Value = Now.Date.ToShortDateString
 
-            xi.SelectNodes("/stapler_highscore/zeit")(0).InsertBefore(nummer, number(0))
+            xi.SelectNodes("/stapler_highscore/zeit")(0).InsertBefore(rang, schlechtere(0))
             xi.SelectNodes("/stapler_highscore/zeit")(0).RemoveChild(xi.SelectNodes("/stapler_highscore/zeit/child::*[last()]")(0))
             Me.Label16_Click(Me.Label16, System.EventArgs.Empty)
         End If
@@ -844,7 +844,7 @@ Public Class Form1
         ' The list still holds ten entries, so the new one sits at index 10 - matches. For
         ' example, 3 matched entries were at indices 7 to 9, so the new row is 7. The LabelN_Click
         ' call above refreshes the grid first, so the row exists.
-        DataGridView1.Rows.Item(10 - number.Count).Selected = True
+        DataGridView1.Rows.Item(10 - schlechtere.Count).Selected = True
     End Sub
 
     'Für RadioButtons in Panel4
@@ -925,24 +925,24 @@ Public Class Form1
         ElseIf e.KeyCode = Windows.Forms.Keys.Left Then
             'links bewegen
             'x an der grenze?
-            For h As Short = 0 To 3
+            For b As Short = 0 To 3
                 ' A move is refused if any block is at the edge or next to a solid cell. OrElse
                 ' keeps x - 1 in range.
-                If formkos(h).X = 0 OrElse (matrix(formkos(h).X - 1, formkos(h).Y) = 2 Or matrix(formkos(h).X - 1, formkos(h).Y) = 4) Then
+                If formkos(b).X = 0 OrElse (matrix(formkos(b).X - 1, formkos(b).Y) = 2 Or matrix(formkos(b).X - 1, formkos(b).Y) = 4) Then
                     Exit Sub
                 End If
             Next
-            For y As Short = 3 To 0 Step -1
-                formkos(y).X -= 1
+            For b As Short = 3 To 0 Step -1
+                formkos(b).X -= 1
             Next
         ElseIf e.KeyCode = Windows.Forms.Keys.Right Then 'Nach rechts!
-            For x As Short = 0 To 3
-                If formkos(x).X = 9 OrElse (matrix(formkos(x).X + 1, formkos(x).Y) = 2 Or matrix(formkos(x).X + 1, formkos(x).Y) = 4) Then
+            For b As Short = 0 To 3
+                If formkos(b).X = 9 OrElse (matrix(formkos(b).X + 1, formkos(b).Y) = 2 Or matrix(formkos(b).X + 1, formkos(b).Y) = 4) Then
                     Exit Sub
                 End If
             Next
-            For y As Short = 3 To 0 Step -1
-                formkos(y).X += 1
+            For b As Short = 3 To 0 Step -1
+                formkos(b).X += 1
             Next
 
         ElseIf e.KeyCode = Windows.Forms.Keys.Up Then
