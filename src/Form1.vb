@@ -595,74 +595,74 @@ Public Class Form1
             Dim rootx As Xml.XmlElement = xi.CreateElement("stapler_highscore")
             xi.AppendChild(rootx)
             rootx = xi.CreateElement("unendlich")
-            Dim rootel, root2, root3, root4 As Xml.XmlNode
+            Dim rang As Xml.XmlNode
             ' Each list starts with ten placeholder ranks. Attribute order matters: highfuell
             ' fills the four grid columns by attribute position, and eintragen appends new entries
             ' in the same order.
             For i As Int16 = 0 To 9
-                rootel = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
+                rang = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
 
-                rootel.Attributes.Append(xi.CreateAttribute("Name"))
-                rootel.Attributes.Append(xi.CreateAttribute("Punkte"))
-                rootel.Attributes.Append(xi.CreateAttribute("Zeit"))
-                rootel.Attributes.Append(xi.CreateAttribute("Datum"))
+                rang.Attributes.Append(xi.CreateAttribute("Name"))
+                rang.Attributes.Append(xi.CreateAttribute("Punkte"))
+                rang.Attributes.Append(xi.CreateAttribute("Zeit"))
+                rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
-                rootel.Attributes("Punkte").Value = "0"
-                rootel.Attributes("Zeit").Value = "99:99:99"
-                rootel.Attributes("Datum").Value = "00.00.0000"
+                rang.Attributes("Punkte").Value = "0"
+                rang.Attributes("Zeit").Value = "99:99:99"
+                rang.Attributes("Datum").Value = "00.00.0000"
 
-                rootx.AppendChild(rootel)
+                rootx.AppendChild(rang)
             Next
             xi.DocumentElement.AppendChild(rootx)
 
             rootx = xi.CreateElement("hoehe")
             For i As Int16 = 0 To 9
-                root2 = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
+                rang = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
 
-                root2.Attributes.Append(xi.CreateAttribute("Name"))
-                root2.Attributes.Append(xi.CreateAttribute("Hoehe_Zeit"))
-                root2.Attributes.Append(xi.CreateAttribute("Hoehe"))
-                root2.Attributes.Append(xi.CreateAttribute("Datum"))
+                rang.Attributes.Append(xi.CreateAttribute("Name"))
+                rang.Attributes.Append(xi.CreateAttribute("Hoehe_Zeit"))
+                rang.Attributes.Append(xi.CreateAttribute("Hoehe"))
+                rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
-                root2.Attributes("Hoehe_Zeit").Value = "0"
-                root2.Attributes("Hoehe").Value = "0"
-                root2.Attributes("Datum").Value = "00.00.0000"
+                rang.Attributes("Hoehe_Zeit").Value = "0"
+                rang.Attributes("Hoehe").Value = "0"
+                rang.Attributes("Datum").Value = "00.00.0000"
 
-                rootx.AppendChild(root2)
+                rootx.AppendChild(rang)
             Next
             xi.DocumentElement.AppendChild(rootx)
 
             rootx = xi.CreateElement("punkte")
             For i As Int16 = 0 To 9
-                root3 = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
+                rang = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
 
-                root3.Attributes.Append(xi.CreateAttribute("Name"))
-                root3.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
-                root3.Attributes.Append(xi.CreateAttribute("Zeit"))
-                root3.Attributes.Append(xi.CreateAttribute("Datum"))
+                rang.Attributes.Append(xi.CreateAttribute("Name"))
+                rang.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
+                rang.Attributes.Append(xi.CreateAttribute("Zeit"))
+                rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
-                root3.Attributes("Punkte_Zeit").Value = "0"
-                root3.Attributes("Zeit").Value = "99:99:99"
-                root3.Attributes("Datum").Value = "00.00.0000"
+                rang.Attributes("Punkte_Zeit").Value = "0"
+                rang.Attributes("Zeit").Value = "99:99:99"
+                rang.Attributes("Datum").Value = "00.00.0000"
 
-                rootx.AppendChild(root3)
+                rootx.AppendChild(rang)
             Next
             xi.DocumentElement.AppendChild(rootx)
 
             rootx = xi.CreateElement("zeit")
             For i As Int16 = 0 To 9
-                root4 = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
+                rang = xi.CreateNode(Xml.XmlNodeType.Element, "Rang", "Rang")
 
-                root4.Attributes.Append(xi.CreateAttribute("Name"))
-                root4.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
-                root4.Attributes.Append(xi.CreateAttribute("Zeit"))
-                root4.Attributes.Append(xi.CreateAttribute("Datum"))
+                rang.Attributes.Append(xi.CreateAttribute("Name"))
+                rang.Attributes.Append(xi.CreateAttribute("Punkte_Zeit"))
+                rang.Attributes.Append(xi.CreateAttribute("Zeit"))
+                rang.Attributes.Append(xi.CreateAttribute("Datum"))
 
-                root4.Attributes("Punkte_Zeit").Value = "0"
-                root4.Attributes("Zeit").Value = "99:99:99"
-                root4.Attributes("Datum").Value = "00.00.0000"
+                rang.Attributes("Punkte_Zeit").Value = "0"
+                rang.Attributes("Zeit").Value = "99:99:99"
+                rang.Attributes("Datum").Value = "00.00.0000"
 
-                rootx.AppendChild(root4)
+                rootx.AppendChild(rang)
             Next
             xi.DocumentElement.AppendChild(rootx)
             xi.Save(My.Application.Info.DirectoryPath + "\highscore.xml")
